@@ -86,7 +86,7 @@ Public Class GoogleRssFeed
         channel.AppendChild(val)
 
         Dim resultSet As DataView
-        resultSet = GoogleServices.Google.GoogleSearch(strQuery, "YOUR_GOOGLE_API_KEY", 0, 10, True, "", False, "lang_ja", "", "")
+        resultSet = GoogleServices.Google.GoogleSearch(searchArgs, "YOUR_GOOGLE_API_KEY", 0, 10, True, "", False, "lang_ja", "", "")
         Dim i As Integer
         For i = 0 To resultSet.Count - 1
             channel.AppendChild(CreateItemEntry(resultSet(i)))
@@ -163,9 +163,9 @@ Public Class GoogleRssFeed
         jm = Int(yy + k * Int(alfa / 7))
         jm = (-1) * Int((Int(jm / 100) + 1) * 3 / 4)
         jd = jy + Int(275 * mm / 9) + dd + (First * jm)
-        ' Julian days begin at noon, hence the half-day offset before the hour fraction is added.
-        jd = jd + 1721027 + 2 * First + 367 * yy - 0.5
-        jd = Int(jd + hr / 24)
+        ' Julian days begin at noon, hence the half-day offset; it and the hour fraction are added
+        ' before the whole day number is taken.
+        jd = Int(jd + 1721027 + 2 * First + 367 * yy - 0.5 + hr / 24)
 
         Return jd
 
