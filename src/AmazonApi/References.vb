@@ -472,4 +472,380 @@ Namespace AmazonApi
         <System.Xml.Serialization.XmlElementAttribute("ResponseGroup")>  _
         Public ResponseGroup() As String
     End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemSearch
+        
+        Public SubscriptionId As String
+        
+        <System.Xml.Serialization.XmlElementAttribute("Request")>  _
+        Public Request() As ItemSearchRequest
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemSearchRequest
+        
+        Public Author As String
+        
+        Public BrowseNode As String
+        
+        Public ItemPage As String
+        
+        Public Keywords As String
+        
+        Public Power As String
+        
+        <System.Xml.Serialization.XmlElementAttribute("ResponseGroup")>  _
+        Public ResponseGroup() As String
+        
+        Public SearchIndex As String
+        
+        Public Sort As String
+        
+        Public Title As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemSearchResponse
+        
+        <System.Xml.Serialization.XmlElementAttribute("Items")>  _
+        Public Items() As Items
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemLookup
+        
+        Public SubscriptionId As String
+        
+        <System.Xml.Serialization.XmlElementAttribute("Request")>  _
+        Public Request() As ItemLookupRequest
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemLookupRequest
+        
+        <System.Xml.Serialization.XmlElementAttribute("ItemId")>  _
+        Public ItemId() As String
+        
+        <System.Xml.Serialization.XmlElementAttribute("ResponseGroup")>  _
+        Public ResponseGroup() As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemLookupResponse
+        
+        <System.Xml.Serialization.XmlElementAttribute("Items")>  _
+        Public Items() As Items
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Items
+        
+        <System.Xml.Serialization.XmlElementAttribute("Item")>  _
+        Public Item() As Item
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Item
+        
+        Public ASIN As String
+        
+        Public DetailPageURL As String
+        
+        Public SalesRank As String
+        
+        Public SmallImage As Image
+        
+        Public MediumImage As Image
+        
+        Public LargeImage As Image
+        
+        Public ItemAttributes As ItemAttributes
+        
+        Public Offers As Offers
+        
+        Public CustomerReviews As CustomerReviews
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemAttributes
+        
+        <System.Xml.Serialization.XmlElementAttribute("Author")>  _
+        Public Author() As String
+        
+        Public Binding As String
+        
+        Public ListPrice As Price
+        
+        Public PublicationDate As String
+        
+        Public Publisher As String
+        
+        Public Title As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Image
+        
+        Public URL As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Price
+        
+        Public FormattedPrice As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Offers
+        
+        <System.Xml.Serialization.XmlElementAttribute("Offer")>  _
+        Public Offer() As Offer
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class Offer
+        
+        <System.Xml.Serialization.XmlElementAttribute("OfferListing")>  _
+        Public OfferListing() As OfferListing
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class OfferListing
+        
+        Public Price As Price
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CustomerReviews
+        
+        Public AverageRating As Decimal
+        
+        Public TotalReviews As String
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class HelpResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class BrowseNodeLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class BrowseNodeLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ListSearch
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ListSearchResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ListLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ListLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CustomerContentSearch
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CustomerContentSearchResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CustomerContentLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CustomerContentLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SimilarityLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SimilarityLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartGet
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartGetResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartAdd
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartAddResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartCreate
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartCreateResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartModify
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartModifyResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartClear
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartClearResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class TransactionLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class TransactionLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerListingSearch
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerListingSearchResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerListingLookup
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class SellerListingLookupResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class MultiOperation
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class MultiOperationResponse
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class TransactionItem
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class BrowseNode
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartAddRequestItem
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ImageSet
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class ItemAttributesLanguage
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartCreateRequestItem
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class TransactionShipment
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class CartModifyRequestItem
+    End Class
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://webservices.amazon.com/AWSECommerceService/2005-10-05")>  _
+    Public Class TransactionShipmentPackage
+    End Class
 End Namespace
