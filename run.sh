@@ -11,7 +11,6 @@ site_port=8080
 fastcgi_port=9000
 proxy_port=8099 # the web-service stand-in, which the site's SOAP calls reach as their HTTP proxy
 run=/tmp/wd02-run
-export MONO_IOMAP=all
 
 stop() {
     for f in "$run"/*.pid; do

@@ -1,6 +1,6 @@
 <%@ Page Language="vb" AutoEventWireup="false" Inherits="wd02.Google1" %>
 <html>
-<head><title>Google Web 検索</title></head>
+<head><meta http-equiv="Content-Type" content="text/html; charset=utf-8" /><title>Google Web 検索</title></head>
 <body>
 <form id="Form1" runat="server">
 <asp:TextBox ID="txtSearchTerm" runat="server" />

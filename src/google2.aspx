@@ -1,6 +1,6 @@
 <%@ Page Language="vb" AutoEventWireup="false" Inherits="wd02.Google2" %>
 <html>
-<head><title>Google 詳細検索</title></head>
+<head><meta http-equiv="Content-Type" content="text/html; charset=utf-8" /><title>Google 詳細検索</title></head>
 <body>
 <form id="Form1" runat="server">
 <p>1. 検索: <asp:TextBox ID="txtSearchTerm1" runat="server" />
