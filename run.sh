@@ -61,8 +61,8 @@ case "${1:-}" in
     start) start ;;
     stop) stop ;;
     test)
-        start
         trap stop EXIT
+        start
         dotnet build tests -nologo -v q
         SITE=http://127.0.0.1:$site_port/ http_proxy=http://127.0.0.1:$proxy_port no_proxy=127.0.0.1,localhost \
             dotnet test tests --no-build
