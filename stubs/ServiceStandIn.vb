@@ -158,7 +158,7 @@ Module ServiceStandIn
         Dim request As XElement = operation.Elements().First(Function(e) e.Name.LocalName = "Request")
         Dim found As IEnumerable(Of Book)
         If operation.Name.LocalName = "ItemLookup" Then
-            Dim ids = From e In request.Elements() Where e.Name.LocalName = "ItemId" Select e.Value
+            Dim ids = (From e In request.Elements() Where e.Name.LocalName = "ItemId" Select e.Value).ToList()
             found = Books.Where(Function(b) ids.Contains(b.Asin))
         Else
             Dim clauses As New List(Of String())
@@ -172,7 +172,8 @@ Module ServiceStandIn
                 Next
             End If
             found = Books.Where(Function(b) clauses.All(Function(c) Matches(b, c(0), c(1))))
-            If Arg(request, "BrowseNode") <> "" Then found = found.Where(Function(b) b.Nodes.Contains(Arg(request, "BrowseNode")))
+            Dim node As String = Arg(request, "BrowseNode")
+            If node <> "" Then found = found.Where(Function(b) b.Nodes.Contains(node))
             If Arg(request, "Sort") = "salesrank" Then found = found.OrderBy(Function(b) b.SalesRank)
             Dim page As Integer = If(Arg(request, "ItemPage") = "", 1, CInt(Arg(request, "ItemPage")))
             found = found.Skip((page - 1) * 10).Take(10)
