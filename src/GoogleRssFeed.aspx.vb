@@ -128,7 +128,7 @@ Public Class GoogleRssFeed
 
         ' Every item gets the time of this request in RFC 1123 form, not a date taken from the
         ' result.
-        pubDate.InnerText = DateTime.Now.ToString("r")
+        pubDate.InnerText = DateTime.UtcNow.ToString("r")
         val.AppendChild(pubDate)
 
         Return val
@@ -138,7 +138,7 @@ Public Class GoogleRssFeed
     ''' Turns a date and time into a whole Julian day number, the form written into the daterange:
     ''' text. Years up to 1585 skip the Gregorian century correction because First is 0.
     ''' </summary>
-    Function g2j(ByVal yy As Integer, ByVal mm As Integer, ByVal dd As Integer, ByVal hr As Integer, ByVal mn As Integer, ByVal sec As Integer) As Integer
+    Function g2j(ByVal yy As Integer, ByVal mm As Integer, ByVal dd As Integer, ByVal hr As Double, ByVal mn As Integer, ByVal sec As Integer) As Integer
         Dim First, jy, jm, jd, k, alfa As Integer
 
         ' There is no year zero, so negative years are moved up by one.

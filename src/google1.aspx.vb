@@ -25,8 +25,9 @@ Public Class Google1
 
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim myDV As DataView = Google.GoogleSearch(txtSearchTerm.Text)
-        ' The estimated total is repeated on every row, so the first row is enough.
-        Dim numItems As Integer = CType(myDV.Item(0).Item("EstimatedTotalResultsCount"), Integer)
+        ' The estimated total is repeated on every row, so the first row is enough; a search with
+        ' no rows counts 0.
+        Dim numItems As Integer = If(myDV.Count = 0, 0, CType(myDV.Item(0).Item("EstimatedTotalResultsCount"), Integer))
         Dim numPages As Integer
 
         dgrdResults.DataSource = myDV

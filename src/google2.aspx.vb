@@ -140,7 +140,7 @@ Public Class Google2
       ByVal yy As Integer, _
       ByVal mm As Integer, _
       ByVal dd As Integer, _
-      ByVal hr As Integer, _
+      ByVal hr As Double, _
       ByVal mn As Integer, _
       ByVal sec As Integer) As Integer
 
@@ -156,8 +156,8 @@ Public Class Google2
             yy += 1
         End If
 
-        ' Minutes and seconds are folded into the hour and rounded to a whole hour by CInt.
-        hr = CInt(hr + (mn / 60) + (sec / 3600))
+        ' Minutes and seconds are folded into the hour as its fraction.
+        hr = hr + (mn / 60) + (sec / 3600)
 
         ' leap switches the Gregorian century correction on; years up to 1585 leave it out.
         leap = 1

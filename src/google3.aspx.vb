@@ -25,9 +25,8 @@ Public Class Google3
 #End Region
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim objDV As DataView = GoogleServices.Google.GoogleSearch(txtSearchTerm.Text, "YOUR_GOOGLE_API_KEY", 0, 10, True, "", False, "lang_ja", "", "")
-        ' Item(0) throws if the search returns no rows; the estimated total is read from the first
-        ' row.
-        Dim intCount As Int32 = CType(objDV.Item(0).Item("EstimatedTotalResultsCount"), Int32)
+        ' A search with no rows counts 0; otherwise the estimated total is read from the first row.
+        Dim intCount As Int32 = If(objDV.Count = 0, 0, CType(objDV.Item(0).Item("EstimatedTotalResultsCount"), Int32))
         dlstGoogle.DataSource = objDV
         dlstGoogle.DataBind()
 

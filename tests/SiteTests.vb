@@ -18,6 +18,9 @@ Public Class SiteTests
         Assert.Equal(Enumerable.Range(1, 10), RowNumbers(html))
         Assert.Equal(3, Regex.Matches(html, "<option value=""\d+"">").Count)
         Assert.Contains("<td>33</td>", html)
+        html = Site.Post("google1.aspx", Site.Get("google1.aspx"), "txtSearchTerm", "データベース", "btnSearch", "Search")
+        Assert.Empty(RowNumbers(html))
+        Assert.Equal(0, Regex.Matches(html, "<option value=""\d+"">").Count)
     End Sub
 
     <Fact>
@@ -72,6 +75,8 @@ Public Class SiteTests
         html = Site.Post("google3.aspx", html, "txtSearchTerm", "web", "dropPages", "2", "__EVENTTARGET", "dropPages")
         Assert.Equal("http://www.webdev.co.jp/web/11.pdf", Site.Links(html)(0))
         Assert.Equal(2, Site.Links(html).Where(Function(url) url.Contains("amazon")).Count())
+        html = Site.Post("google3.aspx", Site.Get("google3.aspx"), "txtSearchTerm", "データベース", "btnSearch", "Search")
+        Assert.Equal({"http://www.amazon.co.jp/exec/obidos/ASIN/4778139186/"}, Site.Links(html))
     End Sub
 
     <Fact>
