@@ -8,7 +8,7 @@ Imports System.Web.SessionState
 Public Class [Global]
 	Inherits System.Web.HttpApplication
 
-#Region " Component Designer 生成コード "
+#Region " コンポーネント デザイナで生成されたコード "
 
 	''' <summary>
 	''' The designer-generated constructor creates components through InitializeComponent.

@@ -40,7 +40,7 @@ Public Class Google2
     Dim designerPlaceholderDeclaration As System.Object
 
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Init
-        'CODEGEN: この用に設されるによりWebフォーム デザイナとのサポート
+        'CODEGEN: この呼び出しは、Web フォーム デザイナで必要です。
         InitializeComponent()
     End Sub
 
