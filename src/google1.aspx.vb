@@ -35,7 +35,7 @@ Public Class Google1
 
         ' Pages are the total divided by ten and rounded down, capped at ten. For example, 57
         ' results give 5 pages.
-        numPages = CInt(Int(numItems / 10))
+        numPages = Int(numItems / 10)
 
         If numPages > 10 Then numPages = 10
 

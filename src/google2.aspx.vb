@@ -182,7 +182,7 @@ Public Class Google2
         c = Int(yy + (ip * Int((ad / 7))))
         ' Century correction that drops three of every four century leap days.
         c = -1 * Int((Int(c / 100) + 1) * 3 / 4)
-        i = CInt(i + Int(275 * mm / 9) + dd + (leap * c))
+        i = i + Int(275 * mm / 9) + dd + (leap * c)
         i = Int(i + 1721027 + 2 * leap + 367 * yy - 0.5 + (hr / 24))
 
         g2j = i
